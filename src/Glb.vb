@@ -1,0 +1,24 @@
+Module Glb
+    Friend Structure Дані_про_павузол
+        Dim slug As String
+        Dim url As String
+    End Structure
+
+    Public Sub OpenInBrowser(url As String)
+        If String.IsNullOrEmpty(url) Then
+            Return
+        End If
+        Dim target As Uri = Nothing
+        ' Only absolute http and https addresses reach the shell, so file paths or other schemes
+        ' in site data never start a program.
+        If Not Uri.TryCreate(url, UriKind.Absolute, target) OrElse _
+           (target.Scheme <> Uri.UriSchemeHttp AndAlso target.Scheme <> Uri.UriSchemeHttps) Then
+            Return
+        End If
+        Try
+            Process.Start(target.AbsoluteUri)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+        End Try
+    End Sub
+End Module

@@ -4,7 +4,7 @@
 # Closes with the line "N passed, N failed".
 cd "$(dirname "$0")" || exit 2
 source stubs/setup.sh
-dotnet build -nologo -v q -clp:ErrorsOnly tests || exit 1
+dotnet build -nologo -v q -clp:"ErrorsOnly;NoSummary" tests || exit 1
 out=$PWD/tests/bin
 rm -f "$out/display"
 Xvfb -displayfd 3 -screen 0 1600x1000x24 3>"$out/display" 2>/dev/null &

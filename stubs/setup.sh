@@ -25,6 +25,9 @@ if [ ! -f "$stubs/bin/cert.pem" ]; then
     -addext subjectAltName=DNS:sitecatalog.example \
     -keyout "$stubs/bin/key.pem" -out "$stubs/bin/cert.pem" 2>/dev/null
 fi
+# cert-sync makes the user store hold just this certificate; a stale one of the same name (from
+# another checkout) would make it drop the file it has just written, so that one goes first.
+rm -f "$HOME/.config/.mono/new-certs/Trust/$(openssl x509 -hash -noout -in "$stubs/bin/cert.pem")".*
 cert-sync --quiet --user "$stubs/bin/cert.pem"
 
 dotnet build -nologo -v q -c Release -o "$stubs/bin/server" "$stubs/CatalogServer" >/dev/null

@@ -12,10 +12,15 @@ Public Class MainWindowTests
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & " — " & i.SubItems(1).Text).ToArray()
     End Function
 
+    ''' <summary>The tabs that the categories add after the two fixed ones.</summary>
+    Private Function CategoryTabs() As TabPage()
+        Return Find(Of TabControl)(window, "TabControl1").TabPages.Cast(Of TabPage).Skip(2).ToArray()
+    End Function
+
     ''' <summary>The lists of the category tabs, once every page of sites is in.</summary>
     Private Function CategoryLists() As ListView()
         Return WaitFor(Function()
-                           Dim lists = Find(Of TabControl)(window, "TabControl1").TabPages.Cast(Of TabPage).Skip(2).Select(Function(t) CType(t.Controls(0), ListView)).ToArray()
+                           Dim lists = CategoryTabs().Select(Function(t) CType(t.Controls(0), ListView)).ToArray()
                            Return If(lists.Sum(Function(l) l.Items.Count) = 7, lists, Nothing)
                        End Function)
     End Function
@@ -30,7 +35,7 @@ Public Class MainWindowTests
     <Fact>
     Sub Categories_give_one_tab_each_with_its_count()
         Dim tabs = WaitFor(Function()
-                               Dim pages = Find(Of TabControl)(window, "TabControl1").TabPages.Cast(Of TabPage).Skip(2).ToArray()
+                               Dim pages = CategoryTabs()
                                Return If(pages.Length = 3, pages.Select(Function(t) t.Text & " " & t.Tag & " " & t.Controls(0).Tag).ToArray(), Nothing)
                            End Function)
         Assert.Equal({"Новини (2) news news", "Ігри (3) games games", "Інструменти (2) tools tools"}, tabs)

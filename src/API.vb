@@ -32,11 +32,11 @@ Module API
         ' shown.
         If IsNothing(request) Then Exit Function
         Try
-            Dim response As HttpWebResponse = request.GetResponse
-            Dim sr As StreamReader = New StreamReader(response.GetResponseStream, System.Text.Encoding.UTF8)
-            Read = sr.ReadToEnd
-            sr.Close()
-            response.Close()
+            Using response As HttpWebResponse = request.GetResponse
+                Using sr As StreamReader = New StreamReader(response.GetResponseStream, System.Text.Encoding.UTF8)
+                    Read = sr.ReadToEnd
+                End Using
+            End Using
         Catch ex As Exception
             ' Any failure, including HTTP error statuses, shows a message and returns Nothing.
             MsgBox(ex.Message, MsgBoxStyle.Critical)

@@ -34,6 +34,10 @@ Public Class Form2
         End If
     End Sub
 
+    Private Sub Form2_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler SystemEvents.UserPreferenceChanged, AddressOf UserPreferenceChanged_Event_handler
+    End Sub
+
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         OpenInBrowser(site_obj.url)
     End Sub
@@ -79,7 +83,14 @@ Public Class Form2
             Return
         End If
         Dim DataContractJsonSerializer As New DataContractJsonSerializer(GetType(MyJSON.Site_class2))
-        Dim item As MyJSON.Site_class2 = DataContractJsonSerializer.ReadObject(New IO.MemoryStream(Encoding.UTF8.GetBytes(json)))
+        Dim item As MyJSON.Site_class2
+        Try
+            item = DataContractJsonSerializer.ReadObject(New IO.MemoryStream(Encoding.UTF8.GetBytes(json)))
+        Catch ex As Exception
+            ' A reply that is not JSON shows its message and leaves the window as it is.
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return
+        End Try
         If IsNothing(item) Then
             Return
         End If

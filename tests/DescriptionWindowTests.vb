@@ -32,7 +32,7 @@ Public Class DescriptionWindowTests
     End Sub
 
     <Fact>
-    Sub Unknown_site_shows_the_404_and_keeps_what_the_constructor_filled()
+    Sub Unknown_site_or_an_error_page_shows_its_message_and_keeps_what_the_constructor_filled()
         Dim json = "{""slug"":""no-such-site"",""name"":""Nowhere"",""url"":""https://nowhere.example/"",""tagline"":""Нема""}"
         Dim site As MyJSON.Site_class = New DataContractJsonSerializer(GetType(MyJSON.Site_class)).ReadObject(New IO.MemoryStream(Text.Encoding.UTF8.GetBytes(json)))
         Dim window As Form = OnUi(Function()
@@ -42,6 +42,11 @@ Public Class DescriptionWindowTests
                                   End Function)
         Assert.Contains("(404) Not Found", CloseMessageBox())
         Threading.Thread.Sleep(500)
+        Assert.Equal({"Nowhere", "https://nowhere.example/", "Нема", "", "", Nothing}, Shown(window))
+
+        ' A reply that is not JSON, such as an error page, comes to the window's fetch as its result.
+        Reply(window, "BackgroundWorker1", "<html><body>502 Bad Gateway</body></html>")
+        Assert.NotEmpty(CloseMessageBox())
         Assert.Equal({"Nowhere", "https://nowhere.example/", "Нема", "", "", Nothing}, Shown(window))
         window.Invoke(New Action(AddressOf window.Close))
     End Sub

@@ -62,6 +62,18 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Sub A_reply_that_is_not_JSON_shows_its_message_and_changes_no_list()
+        Dim lists = CategoryLists()
+        WaitFor(Function() List("ListViewНабираютьГолоси").Items.Count = 7 AndAlso List("ListViewЛідери").Items.Count = 7)
+        For Each fetch In {"BackgroundWorker1", "BackgroundWorkerНабираютьГолоси", "BackgroundWorkerЛідери", "BackgroundWorkerЗавантажитиВсе"}
+            Reply(window, fetch, "<html><body>502 Bad Gateway</body></html>")
+            Assert.NotEmpty(CloseMessageBox())
+        Next
+        Assert.Equal({3, 7, 7, 7}, OnUi(Function() {CategoryTabs().Length, List("ListViewНабираютьГолоси").Items.Count,
+                                                    List("ListViewЛідери").Items.Count, lists.Sum(Function(l) l.Items.Count)}))
+    End Sub
+
+    <Fact>
     Sub Ctrl_C_copies_the_selected_site_address()
         Dim games = CategoryLists()(1)
         Pick(games, 2)

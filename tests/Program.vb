@@ -52,9 +52,15 @@ Module Program
         Return Find(Of StatusStrip)(window, "StatusStrip1").Items(name).Text
     End Function
 
-    ''' <summary>Raises an event on a control as Windows Forms does, through its protected On... method.</summary>
-    Sub Raise(target As Control, method As String, e As EventArgs)
+    ''' <summary>Raises an event on a control or component as Windows Forms does, through its protected On... method.</summary>
+    Sub Raise(target As Object, method As String, e As EventArgs)
         target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {e})
+    End Sub
+
+    ''' <summary>Hands a window's fetch (a BackgroundWorker) a reply as its result, as the worker does when it completes.</summary>
+    Sub Reply(window As Form, worker As String, text As String)
+        Dim fetch = window.GetType().GetProperty(worker, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(window)
+        window.BeginInvoke(New Action(Sub() Raise(fetch, "OnRunWorkerCompleted", New ComponentModel.RunWorkerCompletedEventArgs(text, Nothing, False))))
     End Sub
 
     ''' <summary>Waits for a message box, closes it and gives its text.</summary>

@@ -42,13 +42,7 @@ Public Class Form1
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Categories.Category_data))
         ' The serializer reads from a stream, so the response text is turned back into UTF-8 bytes
         ' first.
-        Dim DeserializedPerson As MyJSON.Categories.Category_data
-        Try
-            DeserializedPerson = json_des.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(serialized_text)))
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-            Return
-        End Try
+        Dim DeserializedPerson As MyJSON.Categories.Category_data = Glb.ReadJson(json_des, serialized_text)
         If IsNothing(DeserializedPerson) Then Return
         If DeserializedPerson.data.Count <= 0 Then Return
 
@@ -105,13 +99,7 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Trending.Trending_data))
-        Dim DeserializedPerson As MyJSON.Trending.Trending_data
-        Try
-            DeserializedPerson = json_des.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(serialized_text)))
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-            Return
-        End Try
+        Dim DeserializedPerson As MyJSON.Trending.Trending_data = Glb.ReadJson(json_des, serialized_text)
         If IsNothing(DeserializedPerson) Then Return
         If DeserializedPerson.data.Count <= 0 Then Return
 
@@ -127,13 +115,7 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Top.Top_data))
-        Dim DeserializedPerson As MyJSON.Top.Top_data
-        Try
-            DeserializedPerson = json_des.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(serialized_text)))
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-            Return
-        End Try
+        Dim DeserializedPerson As MyJSON.Top.Top_data = Glb.ReadJson(json_des, serialized_text)
         If IsNothing(DeserializedPerson) Then Return
         If DeserializedPerson.data.Count <= 0 Then Return
         '
@@ -220,13 +202,7 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Sites_class))
-        Dim DeserializedPerson As MyJSON.Sites_class
-        Try
-            DeserializedPerson = json_des.ReadObject(New MemoryStream(Encoding.UTF8.GetBytes(serialized_text)))
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-            Return
-        End Try
+        Dim DeserializedPerson As MyJSON.Sites_class = Glb.ReadJson(json_des, serialized_text)
         If IsNothing(DeserializedPerson) Then Return
         If DeserializedPerson.data.Count <= 0 Then
             ToolStripProgressBar1.Visible = False

@@ -83,14 +83,7 @@ Public Class Form2
             Return
         End If
         Dim DataContractJsonSerializer As New DataContractJsonSerializer(GetType(MyJSON.Site_class2))
-        Dim item As MyJSON.Site_class2
-        Try
-            item = DataContractJsonSerializer.ReadObject(New IO.MemoryStream(Encoding.UTF8.GetBytes(json)))
-        Catch ex As Exception
-            ' A reply that is not JSON shows its message and leaves the window as it is.
-            MsgBox(ex.Message, MsgBoxStyle.Critical)
-            Return
-        End Try
+        Dim item As MyJSON.Site_class2 = ReadJson(DataContractJsonSerializer, json)
         If IsNothing(item) Then
             Return
         End If

@@ -21,4 +21,17 @@ Module Glb
             MsgBox(ex.Message, MsgBoxStyle.Critical)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Reads a reply with the serializer. A reply that is not JSON, such as an error page, shows
+    ''' its message and gives Nothing, which the callers treat as no answer.
+    ''' </summary>
+    Public Function ReadJson(serializer As System.Runtime.Serialization.Json.DataContractJsonSerializer, reply As String) As Object
+        Try
+            Return serializer.ReadObject(New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(reply)))
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return Nothing
+        End Try
+    End Function
 End Module

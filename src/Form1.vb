@@ -1,5 +1,3 @@
-Imports System.IO, System.Text
-
 Public Class Form1
 
     Public Sub New()
@@ -40,27 +38,24 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Categories.Category_data))
-        ' The serializer reads from a stream, so the response text is turned back into UTF-8 bytes
-        ' first.
-        Dim DeserializedPerson As MyJSON.Categories.Category_data = Glb.ReadJson(json_des, serialized_text)
-        If IsNothing(DeserializedPerson) Then Return
-        If DeserializedPerson.data.Count <= 0 Then Return
+        Dim categories As MyJSON.Categories.Category_data = Glb.ReadJson(json_des, serialized_text)
+        If IsNothing(categories) Then Return
+        If categories.data.Count <= 0 Then Return
 
-        For i = 0 To DeserializedPerson.data.Count - 1
+        For i = 0 To categories.data.Count - 1
             ' Створюємо вкладки для кожної категорії
-            Dim captiontext As String = DeserializedPerson.data(i).name & " (" & CStr(DeserializedPerson.data(i).count) & ")"
+            Dim captiontext As String = categories.data(i).name & " (" & CStr(categories.data(i).count) & ")"
             Dim tabitem As New TabPage(captiontext)
-            tabitem.Tag = DeserializedPerson.data(i).slug
+            tabitem.Tag = categories.data(i).slug
 
             ' Створюємо списки в кожній вкладці
-            Dim lv As New ListView
             ' The category slug is the key for this list; a duplicate slug in the response makes
             ' Add throw.
-            listviews.Add(DeserializedPerson.data(i).slug, New ListView)
-            AddHandler listviews(DeserializedPerson.data(i).slug).MouseDoubleClick, AddressOf ListView_MouseDoubleClick
-            AddHandler listviews(DeserializedPerson.data(i).slug).MouseClick, AddressOf ListView_MouseClick
-            AddHandler listviews(DeserializedPerson.data(i).slug).KeyUp, AddressOf ListView_KeyUp
-            With listviews(DeserializedPerson.data(i).slug)
+            listviews.Add(categories.data(i).slug, New ListView)
+            AddHandler listviews(categories.data(i).slug).MouseDoubleClick, AddressOf ListView_MouseDoubleClick
+            AddHandler listviews(categories.data(i).slug).MouseClick, AddressOf ListView_MouseClick
+            AddHandler listviews(categories.data(i).slug).KeyUp, AddressOf ListView_KeyUp
+            With listviews(categories.data(i).slug)
                 .Parent = tabitem
                 .ShowItemToolTips = True
                 .FullRowSelect = True
@@ -72,7 +67,7 @@ Public Class Form1
                 .Columns.Add("Назва", 400)
                 .Columns.Add("Опис", 600)
                 ' This is the same slug used as the dictionary key and as the tab's Tag.
-                .Tag = DeserializedPerson.data(i).slug ' присвоюємо той текст, за яким в інтернеті шукається інф-я про категорію зазначену в списку
+                .Tag = categories.data(i).slug ' присвоюємо той текст, за яким в інтернеті шукається інф-я про категорію зазначену в списку
             End With
 
             With TabControl1
@@ -99,11 +94,11 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Trending.Trending_data))
-        Dim DeserializedPerson As MyJSON.Trending.Trending_data = Glb.ReadJson(json_des, serialized_text)
-        If IsNothing(DeserializedPerson) Then Return
-        If DeserializedPerson.data.Count <= 0 Then Return
+        Dim trending As MyJSON.Trending.Trending_data = Glb.ReadJson(json_des, serialized_text)
+        If IsNothing(trending) Then Return
+        If trending.data.Count <= 0 Then Return
 
-        Заповнити_перелік(ListViewНабираютьГолоси, DeserializedPerson.data)
+        Заповнити_перелік(ListViewНабираютьГолоси, trending.data)
     End Sub
 
     Private Sub BackgroundWorkerЛідери_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerЛідери.DoWork
@@ -115,11 +110,11 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Top.Top_data))
-        Dim DeserializedPerson As MyJSON.Top.Top_data = Glb.ReadJson(json_des, serialized_text)
-        If IsNothing(DeserializedPerson) Then Return
-        If DeserializedPerson.data.Count <= 0 Then Return
+        Dim leaders As MyJSON.Top.Top_data = Glb.ReadJson(json_des, serialized_text)
+        If IsNothing(leaders) Then Return
+        If leaders.data.Count <= 0 Then Return
         '
-        Заповнити_перелік(ListViewЛідери, DeserializedPerson.data)
+        Заповнити_перелік(ListViewЛідери, leaders.data)
     End Sub
 
     Private Sub Заповнити_перелік(ByRef l As ListView, ByRef перелік As List(Of MyJSON.Site_class))
@@ -202,28 +197,28 @@ Public Class Form1
         If String.IsNullOrEmpty(serialized_text) Then Return
         '
         Dim json_des As New System.Runtime.Serialization.Json.DataContractJsonSerializer(GetType(MyJSON.Sites_class))
-        Dim DeserializedPerson As MyJSON.Sites_class = Glb.ReadJson(json_des, serialized_text)
-        If IsNothing(DeserializedPerson) Then Return
-        If DeserializedPerson.data.Count <= 0 Then
+        Dim page As MyJSON.Sites_class = Glb.ReadJson(json_des, serialized_text)
+        If IsNothing(page) Then Return
+        If page.data.Count <= 0 Then
             ToolStripProgressBar1.Visible = False
             Return
         End If
         ' The label starts with no text, so only the first page sets the total and later pages
         ' leave it as it is.
         If ToolStripStatusLabelВсього.Text = String.Empty Then
-            ToolStripStatusLabelВсього.Text = "Всього " & DeserializedPerson.meta.total
+            ToolStripStatusLabelВсього.Text = "Всього " & page.meta.total
         End If
-        For i = 0 To DeserializedPerson.data.Count - 1
-            Dim lvi As New ListViewItem(DeserializedPerson.data(i).name)
+        For i = 0 To page.data.Count - 1
+            Dim lvi As New ListViewItem(page.data(i).name)
             With lvi
-                .ToolTipText = DeserializedPerson.data(i).tagline
-                .SubItems.Add(DeserializedPerson.data(i).tagline)
-                .Tag = DeserializedPerson.data(i)
+                .ToolTipText = page.data(i).tagline
+                .SubItems.Add(page.data(i).tagline)
+                .Tag = page.data(i)
             End With
             ' The site's category must equal the slug of a tab built from the category list; any
             ' other value throws KeyNotFoundException, so sites can only be loaded after every tab
             ' exists.
-            With listviews(DeserializedPerson.data(i).category)
+            With listviews(page.data(i).category)
                 .BeginUpdate()
                 .SuspendLayout()
                 .Items.Add(lvi)
@@ -233,7 +228,7 @@ Public Class Form1
         Next
         ' An empty next link marks the last page, and the progress bar is hidden only here or when
         ' a page comes back with no sites.
-        If String.IsNullOrEmpty(DeserializedPerson.links.next) Then
+        If String.IsNullOrEmpty(page.links.next) Then
             ToolStripProgressBar1.Visible = False
             Return
         End If
@@ -241,7 +236,7 @@ Public Class Form1
         ' Each page restarts the same worker with the next-page link. This is allowed here because
         ' the worker is no longer busy once RunWorkerCompleted is raised. Pages therefore load
         ' strictly one after another until the link is empty.
-        BackgroundWorkerЗавантажитиВсе.RunWorkerAsync(DeserializedPerson.links.next)
+        BackgroundWorkerЗавантажитиВсе.RunWorkerAsync(page.links.next)
     End Sub
 
     Private Sub Form1_HelpRequested(sender As Object, hlpevent As System.Windows.Forms.HelpEventArgs) Handles Me.HelpRequested

@@ -28,6 +28,8 @@ Module Glb
     ''' </summary>
     Public Function ReadJson(serializer As System.Runtime.Serialization.Json.DataContractJsonSerializer, reply As String) As Object
         Try
+            ' The serializer reads from a stream, so the response text is turned back into UTF-8
+            ' bytes first.
             Return serializer.ReadObject(New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(reply)))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical)

@@ -1,5 +1,3 @@
-Imports System.ComponentModel
-Imports System.Text
 Imports System.Runtime.Serialization.Json
 Imports Microsoft.Win32
 Imports System.Media
@@ -76,26 +74,25 @@ Public Class Form2
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(sender As System.Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted
-        Dim json As String = CType(e.Result, String)
+        Dim json As String = e.Result
         ' An empty or missing response leaves the window showing only what the constructor filled
         ' in.
         If String.IsNullOrEmpty(json) Then
             Return
         End If
-        Dim DataContractJsonSerializer As New DataContractJsonSerializer(GetType(MyJSON.Site_class2))
-        Dim item As MyJSON.Site_class2 = ReadJson(DataContractJsonSerializer, json)
+        Dim json_des As New DataContractJsonSerializer(GetType(MyJSON.Site_data))
+        Dim item As MyJSON.Site_data = ReadJson(json_des, json)
         If IsNothing(item) Then
             Return
         End If
         With Me
-            .site_obj.views = CType(String.Copy(item.data.views), UInteger)
-            .site_obj.clicks = CType(String.Copy(item.data.clicks), UInteger)
+            .site_obj.views = item.data.views
+            .site_obj.clicks = item.data.clicks
             ' A missing screenshot is stored as an empty string rather than Nothing.
-            .site_obj.screenshot = String.Copy(IIf(String.IsNullOrEmpty(item.data.screenshot), String.Empty, item.data.screenshot))
+            .site_obj.screenshot = IIf(String.IsNullOrEmpty(item.data.screenshot), String.Empty, item.data.screenshot)
             .PictureBox1.ImageLocation = site_obj.screenshot
             .ToolStripStatusLabel1.Text = "Перегляди: " & CStr(site_obj.views)
             .ToolStripStatusLabel2.Text = "Переходи: " & CStr(site_obj.clicks)
         End With
-        item = Nothing
     End Sub
 End Class

@@ -43,7 +43,7 @@ Namespace MyJSON
     ''' A single-site response wraps the site in a "data" object. Form2 reads only views, clicks and
     ''' screenshot from it.
     ''' </summary>
-    <Runtime.Serialization.DataContract()> Public Class Site_class2
+    <Runtime.Serialization.DataContract()> Public Class Site_data
         <Runtime.Serialization.DataMember()> Friend data As Site_class
     End Class
 #End Region
